@@ -1,0 +1,17 @@
+Namespace MyJSON.Projects
+<System.Runtime.Serialization.DataContract()> Public Class ProjectDatailsAttributes
+    <System.Runtime.Serialization.DataMember()> Friend name As String
+    <System.Runtime.Serialization.DataMember()> Friend description_html As String
+    ''' <summary>
+    ''' Qualified because Employer names both the namespace and the class inside it.
+    ''' </summary>
+    <System.Runtime.Serialization.DataMember()> Friend employer As Employer.Employer
+    <System.Runtime.Serialization.DataMember()> Friend status As Status
+    <System.Runtime.Serialization.DataMember()> Friend budget As Budget
+    <System.Runtime.Serialization.DataMember()> Friend safe_type As String
+    ''' <summary>
+    ''' expired_at is a raw string, unparsed here.
+    ''' </summary>
+    <System.Runtime.Serialization.DataMember()> Friend expired_at As String
+End Class
+End Namespace
