@@ -230,7 +230,7 @@ Public Class FormSpecialization
     ''' <summary>
     ''' Labels start hidden in the designer. A null value leaves its label hidden and unchanged.
     ''' </summary>
-    Private Sub Mkv(a As String, l As ToolStripStatusLabel)
+    Private Shared Sub Mkv(a As String, l As ToolStripStatusLabel)
         If Not IsNothing(a) Then
             With l
                 .Visible = True
@@ -240,11 +240,24 @@ Public Class FormSpecialization
     End Sub
 
     Private Sub ЗавантажитиПрофіль()
+        ЗавантажитиПрофіль(StatusStrip1)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the status bar's labels, named after the profile's fields, and remembers the login.
+    ''' MDIForm uses it for its own status bar.
+    ''' </summary>
+    Friend Shared Sub ЗавантажитиПрофіль(StatusStrip1 As StatusStrip)
         Dim s As String = FreelancehuntAPI.MyProfile
         If String.IsNullOrEmpty(s) Then Exit Sub
         Dim ser As New DataContractJsonSerializer(GetType(MyProfile))
         Dim p As MyProfile = DirectCast(ser.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(s))), MyProfile)
         If IsNothing(p) Then Exit Sub
+        Glb.Login = p.data.attributes.login
+        Dim rating = StatusStrip1.Items("rating"), rating_position = StatusStrip1.Items("rating_position")
+        Dim positive_reviews = StatusStrip1.Items("positive_reviews"), negative_reviews = StatusStrip1.Items("negative_reviews")
+        Dim completed_projects = StatusStrip1.Items("completed_projects"), success_rate = StatusStrip1.Items("success_rate")
+        Dim plus_ends_at = StatusStrip1.Items("plus_ends_at"), view_count = StatusStrip1.Items("view_count")
         Mkv(p.data.attributes.rating, rating)
         Mkv(p.data.attributes.rating_position, rating_position)
         Mkv(p.data.attributes.positive_reviews, positive_reviews)
@@ -340,7 +353,7 @@ Public Class FormSpecialization
         End If
     End Sub
 
-    Private Sub ПеревіритиЧиЄновіОголошенняПоСпеціалізації()
+    Friend Sub ПеревіритиЧиЄновіОголошенняПоСпеціалізації()
         ' A check requested while one is running is dropped, not queued.
         If bw2.IsBusy Then Exit Sub
         bw2.RunWorkerAsync()
@@ -355,63 +368,74 @@ Public Class FormSpecialization
             'Есть ли новые объявления
             Dim чи_є_нові_оголошення As Boolean
             If String.IsNullOrEmpty(e.Result.ToString) Then Exit Sub
-            Dim ser As New DataContractJsonSerializer(GetType(Feed))
-            Dim f As Feed = DirectCast(ser.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(e.Result.ToString))), Feed)
+            Dim f As Feed = ПеревіритиFeed(e.Result.ToString, NotifyIcon1, чи_є_нові_оголошення)
             If IsNothing(f) Then Exit Sub
-            If f.data.Count <= 0 Then Exit Sub
-            Dim s As String = String.Empty
-            For i As Integer = 0 To f.data.Count - 1
-                ' The hash covers every message, including those from the "freelancehunt" login
-                ' removed below. Any change in content or order counts as new, not just additions.
-                s += Trim(f.data(i).attributes.message)
-            Next
-            Dim hash As String
-            Using md5Hash = MD5.Create()
-                ' MD5 over UTF-16 bytes gives 16 bytes, written as 32 lowercase hex characters.
-                Dim bytes As Byte() = md5Hash.ComputeHash(Encoding.Unicode.GetBytes(s))
-                Dim sb As New StringBuilder
-                Dim i As Integer = 0
-                For i = 0 To bytes.Length - 1
-                    sb.Append(bytes(i).ToString("x2"))
-                Next
-                hash = sb.ToString
-            End Using
-
-            Dim сомчик As StringComparer = StringComparer.OrdinalIgnoreCase
-            ' With no stored hash, as on first run, the server's is_new flags decide instead. The
-            ' beep and balloon repeat for each new item.
-            If String.IsNullOrEmpty(My.Settings.feed_hash) Then
-                For i As Integer = 0 To f.data.Count - 1
-                    If f.data(i).attributes.is_new Then
-                        чи_є_нові_оголошення = True
-                        SystemSounds.Beep.Play()
-                        NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
-                    End If
-                Next
-            Else
-                ' The stored hash is compared without regard to case.
-                If 0 <> сомчик.Compare(hash, My.Settings.feed_hash) Then
-                    чи_є_нові_оголошення = True
-                    SystemSounds.Beep.Play()
-                    NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
-                End If
-            End If
-            ' Removing from the end keeps the remaining indices valid.
-            For i As Integer = f.data.Count - 1 To 0 Step -1
-                If Not IsNothing(f.data(i).attributes.from) AndAlso f.data(i).attributes.from.login.ToLowerInvariant = "freelancehunt" Then
-                    f.data.RemoveAt(i)
-                End If
-            Next
-            If Not String.IsNullOrEmpty(hash) Then
-                ' The hash lives in My.Settings. This class saves settings in FormClosing.
-                My.Settings.feed_hash = hash
-            End If
 
             ' CancelAsync may have been called while the feed was being parsed.
             If e.Cancelled Then Exit Sub
             ЗреагуватиНаОголошення(f, чи_є_нові_оголошення)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Reads the my/feed JSON, tells the user through n when there are new items, stores the hash and
+    ''' returns the feed without the items from "freelancehunt"; Nothing for an empty feed. MDIForm
+    ''' uses it with its own tray icon.
+    ''' </summary>
+    Friend Shared Function ПеревіритиFeed(json As String, NotifyIcon1 As NotifyIcon, Optional ByRef чи_є_нові_оголошення As Boolean = False) As Feed
+        Dim ser As New DataContractJsonSerializer(GetType(Feed))
+        Dim f As Feed = DirectCast(ser.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(json))), Feed)
+        If IsNothing(f) Then Return Nothing
+        If f.data.Count <= 0 Then Return Nothing
+        Dim s As String = String.Empty
+        For i As Integer = 0 To f.data.Count - 1
+            ' The hash covers every message, including those from the "freelancehunt" login
+            ' removed below. Any change in content or order counts as new, not just additions.
+            s += Trim(f.data(i).attributes.message)
+        Next
+        Dim hash As String
+        Using md5Hash = MD5.Create()
+            ' MD5 over UTF-16 bytes gives 16 bytes, written as 32 lowercase hex characters.
+            Dim bytes As Byte() = md5Hash.ComputeHash(Encoding.Unicode.GetBytes(s))
+            Dim sb As New StringBuilder
+            Dim i As Integer = 0
+            For i = 0 To bytes.Length - 1
+                sb.Append(bytes(i).ToString("x2"))
+            Next
+            hash = sb.ToString
+        End Using
+
+        Dim сомчик As StringComparer = StringComparer.OrdinalIgnoreCase
+        ' With no stored hash, as on first run, the server's is_new flags decide instead. The
+        ' beep and balloon repeat for each new item.
+        If String.IsNullOrEmpty(My.Settings.feed_hash) Then
+            For i As Integer = 0 To f.data.Count - 1
+                If f.data(i).attributes.is_new Then
+                    чи_є_нові_оголошення = True
+                    SystemSounds.Beep.Play()
+                    NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
+                End If
+            Next
+        Else
+            ' The stored hash is compared without regard to case.
+            If 0 <> сомчик.Compare(hash, My.Settings.feed_hash) Then
+                чи_є_нові_оголошення = True
+                SystemSounds.Beep.Play()
+                NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
+            End If
+        End If
+        ' Removing from the end keeps the remaining indices valid.
+        For i As Integer = f.data.Count - 1 To 0 Step -1
+            If Not IsNothing(f.data(i).attributes.from) AndAlso f.data(i).attributes.from.login.ToLowerInvariant = "freelancehunt" Then
+                f.data.RemoveAt(i)
+            End If
+        Next
+        If Not String.IsNullOrEmpty(hash) Then
+            ' The hash lives in My.Settings. This class saves settings in FormClosing.
+            My.Settings.feed_hash = hash
+        End If
+        Return f
+    End Function
 
     Private Sub bw2_DoWork(sender As Object, e As DoWorkEventArgs) Handles bw2.DoWork
         e.Result = FreelancehuntAPI.МояСпеціалізація

@@ -23,7 +23,7 @@ Module FreelancehuntAPI
     Public Function CreateRequest(url As String, method As String, Optional ByRef headers As Dictionary(Of String, String) = Nothing) As Net.HttpWebRequest
         Dim Request As Net.HttpWebRequest
 
-        Const ServerStateUrl As String = "https://api.freelancehunt.com/v2/"
+        Dim ServerStateUrl As String = My.Settings.APIUrl
         ' The server is checked before any request is built, so an unreachable host gives one tray
         ' notice instead of a failing request later.
         If Not WinAPI.InternetCheckConnectionA(ServerStateUrl, 1, 0) Then
@@ -32,7 +32,7 @@ Module FreelancehuntAPI
         End If
 
         Try
-            Request = HttpWebRequest.Create("https://api.freelancehunt.com/v2/" + url)
+            Request = HttpWebRequest.Create(ServerStateUrl + url)
             With Request
                 'Headers
                 If Not IsNothing(headers) Then
@@ -155,6 +155,78 @@ Module FreelancehuntAPI
         Result = Read(Request)
 
         Return Result
+    End Function
+
+    ''' <summary>
+    ''' Returns the raw JSON of a GET, empty if no request was built and Nothing if the call failed.
+    ''' </summary>
+    Private Function Отримати(url As String) As String
+        Dim Request As Net.HttpWebRequest = CreateRequest(url, "GET", Nothing)
+        If IsNothing(Request) Then Return String.Empty
+        Return Read(Request)
+    End Function
+
+    ''' <summary>
+    ''' Sends the request with тіло written as JSON, if given. True when the server took it.
+    ''' </summary>
+    Private Function Надіслати(url As String, method As String, Optional тіло As Object = Nothing) As Boolean
+        Dim Request As Net.HttpWebRequest = CreateRequest(url, method, Nothing)
+        If IsNothing(Request) Then Return False
+        If Not IsNothing(тіло) Then
+            Request.ContentType = "application/json"
+            Try
+                Using потік As Stream = Request.GetRequestStream
+                    Dim ser As New Runtime.Serialization.Json.DataContractJsonSerializer(тіло.GetType)
+                    ser.WriteObject(потік, тіло)
+                End Using
+            Catch ex As WebException
+                RaiseEvent ПоказатиСповіщенняЧерезNotifyIcon(20000, "Freelancehunt", ex.Message + vbNewLine + Request.RequestUri.ToString, ToolTipIcon.Error)
+                Return False
+            End Try
+        End If
+        Return Not IsNothing(Read(Request))
+    End Function
+
+    ''' <summary>Перелік переписок (GET threads)</summary>
+    Public Function ThreadsList() As String
+        Return Отримати("threads")
+    End Function
+
+    ''' <summary>Повідомлення переписки (GET threads/{id})</summary>
+    Public Function ThreadMessagesList(id As String) As String
+        Return Отримати("threads/" + id)
+    End Function
+
+    ''' <summary>Видаляє переписку</summary>
+    Public Function ThreadMessagesDelete(id As String) As Boolean
+        Return Надіслати("threads/" + id, "DELETE")
+    End Function
+
+    ''' <summary>Позначає переписку прочитаною</summary>
+    Public Function ThreadMessagesMarkAsRead(id As String) As Boolean
+        Return Надіслати("threads/" + id + "/read", "POST")
+    End Function
+
+    ''' <summary>Додає повідомлення до переписки</summary>
+    ''' <returns>id переписки, якщо сервер прийняв повідомлення, інакше порожній рядок</returns>
+    Public Function AddMessageToTheThread(id As String, text As String) As String
+        If Надіслати("threads/" + id, "POST", New MyJSON.Threads.MessageObjectClass With {.message_html = text}) Then Return id
+        Return String.Empty
+    End Function
+
+    ''' <summary>Надсилає запит у підтримку</summary>
+    Public Function ThreadMessagesSupport(subject As String, message As String) As Boolean
+        Return Надіслати("threads/support", "POST", New MyJSON.Threads.SupportMessage With {.subject = subject, .message_html = message})
+    End Function
+
+    ''' <summary>Перелік навичок (GET skills)</summary>
+    Public Function Навички() As String
+        Return Отримати("skills")
+    End Function
+
+    ''' <summary>Сторінка оголошень; запит - шлях від адреси API, наприклад projects?filter[skill_id]=1</summary>
+    Public Function Оголошення(запит As String) As String
+        Return Отримати(запит)
     End Function
 
 End Module

@@ -1,3 +1,7 @@
+Imports System.IO
+Imports System.Media
+Imports System.Runtime.Serialization.Json
+Imports System.Text
 Imports Microsoft.Win32
 
 Public Class MDIForm
@@ -62,7 +66,52 @@ Public Class MDIForm
                 DirectCast(МоваToolStripMenuItem.DropDownItems(n), ToolStripMenuItem).CheckState = CheckState.Checked
             End If
         Next
+        AddHandler FreelancehuntAPI.ПоказатиСповіщенняЧерезNotifyIcon, AddressOf ЗреагуватиНаСповіщенняЧерезNotifyIcon
         ЗавантажитиПрофіль()
+    End Sub
+
+    Private Sub ЗреагуватиНаСповіщенняЧерезNotifyIcon(timeout As Integer, tipTitle As String, tipText As String, tipIcon As ToolTipIcon)
+        NotifyIcon1.ShowBalloonTip(timeout, tipTitle, tipText, tipIcon)
+    End Sub
+
+    ''' <summary>Завантажує профіль у рядок стану головного вікна</summary>
+    Private Sub ЗавантажитиПрофіль()
+        FormSpecialization.ЗавантажитиПрофіль(StatusStrip1)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the threads, raises Glb.ЄНовіПовідомлення for each unread one and tells the user.
+    ''' </summary>
+    Friend Sub ПеревіритиЧиЄНовіПовідомлення()
+        Dim s As String = FreelancehuntAPI.ThreadsList
+        If String.IsNullOrEmpty(s) Then Exit Sub
+        Dim ser As New DataContractJsonSerializer(GetType(MyJSON.Threads.Threads))
+        Dim t As MyJSON.Threads.Threads = ser.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(s)))
+        If IsNothing(t.data) Then Exit Sub
+        Dim чи_є_нові_повідомлення As Boolean
+        For Each th As MyJSON.Threads.ThreadObjectClass In t.data
+            If th.attributes.is_unread Then
+                чи_є_нові_повідомлення = True
+                Glb.ПовідомитиПроНовіПовідомлення(th.id)
+            End If
+        Next
+        If чи_є_нові_повідомлення Then
+            SystemSounds.Beep.Play()
+            NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові повідомлення", ToolTipIcon.Info)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' True: FormSpecialization runs its own check. False: the main window reads my/feed itself with
+    ''' the same rule and tells the user through its own tray icon.
+    ''' </summary>
+    Friend Sub ПеревіритиЧиЄновіОголошенняПоСпеціалізації(вікно_спеціалізації As Boolean)
+        If вікно_спеціалізації Then
+            FormSpecialization.ПеревіритиЧиЄновіОголошенняПоСпеціалізації()
+        Else
+            Dim s As String = FreelancehuntAPI.МояСпеціалізація
+            If Not String.IsNullOrEmpty(s) Then FormSpecialization.ПеревіритиFeed(s, NotifyIcon1)
+        End If
     End Sub
 
 

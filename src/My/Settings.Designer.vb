@@ -134,6 +134,63 @@ Namespace My
                 Me("ListViewName") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property fw() As Boolean
+            Get
+                Return CType(Me("fw"),Boolean)
+            End Get
+            Set
+                Me("fw") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property sw() As Boolean
+            Get
+                Return CType(Me("sw"),Boolean)
+            End Get
+            Set
+                Me("sw") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property mw() As Boolean
+            Get
+                Return CType(Me("mw"),Boolean)
+            End Get
+            Set
+                Me("mw") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property threads_by_subject() As Boolean
+            Get
+                Return CType(Me("threads_by_subject"),Boolean)
+            End Get
+            Set
+                Me("threads_by_subject") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.freelancehunt.com/v2/")>  _
+        Public ReadOnly Property APIUrl() As String
+            Get
+                Return CType(Me("APIUrl"),String)
+            End Get
+        End Property
     End Class
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _

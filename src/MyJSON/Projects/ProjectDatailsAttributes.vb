@@ -3,9 +3,9 @@ Namespace MyJSON.Projects
     <System.Runtime.Serialization.DataMember()> Friend name As String
     <System.Runtime.Serialization.DataMember()> Friend description_html As String
     ''' <summary>
-    ''' Qualified because Employer names both the namespace and the class inside it.
+    ''' Qualified from MyJSON because inside MyJSON.Projects a bare Employer names the class Projects.Employer.
     ''' </summary>
-    <System.Runtime.Serialization.DataMember()> Friend employer As Employer.Employer
+    <System.Runtime.Serialization.DataMember()> Friend employer As MyJSON.Employer.Employer
     <System.Runtime.Serialization.DataMember()> Friend status As Status
     <System.Runtime.Serialization.DataMember()> Friend budget As Budget
     <System.Runtime.Serialization.DataMember()> Friend safe_type As String

@@ -1,0 +1,6 @@
+Public Class KeyForm
+    Public Sub New()
+        Font = SystemFonts.MessageBoxFont
+        InitializeComponent()
+    End Sub
+End Class
