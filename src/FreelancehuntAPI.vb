@@ -44,6 +44,8 @@ Module FreelancehuntAPI
 
                 ' Upper-casing lets callers pass "get" or "post".
                 .Method = method.ToUpper
+                ' Mono sends no Content-Length for a POST without a body, and servers answer 411.
+                If .Method = "POST" Then .ContentLength = 0
                 .Accept = "application/json"
                 .Headers.Add("Accept-Language", My.Settings.APILang)
                 .Headers.Add("Authorization", "Bearer " + Credential.GetAPIKey)
@@ -175,9 +177,12 @@ Module FreelancehuntAPI
         If Not IsNothing(тіло) Then
             Request.ContentType = "application/json"
             Try
+                Dim json As New MemoryStream
+                Dim ser As New Runtime.Serialization.Json.DataContractJsonSerializer(тіло.GetType)
+                ser.WriteObject(json, тіло)
+                Request.ContentLength = json.Length
                 Using потік As Stream = Request.GetRequestStream
-                    Dim ser As New Runtime.Serialization.Json.DataContractJsonSerializer(тіло.GetType)
-                    ser.WriteObject(потік, тіло)
+                    json.WriteTo(потік)
                 End Using
             Catch ex As WebException
                 RaiseEvent ПоказатиСповіщенняЧерезNotifyIcon(20000, "Freelancehunt", ex.Message + vbNewLine + Request.RequestUri.ToString, ToolTipIcon.Error)

@@ -260,14 +260,15 @@ Public Class MDIForm
             Hide()
             Exit Sub
         End If
-        ' Children are shown again before the main form is shown and activated.
+        ' The taskbar button comes back first: changing ShowInTaskbar recreates the window, and under
+        ' Mono that hides the children again. Then the children are shown and the main form activated.
         If Not Visible Then
             Dim i As Integer
+            ShowInTaskbar = True
+            Show()
             For i = 0 To MdiChildren.Length - 1
                 MdiChildren(i).Show()
             Next i
-            ShowInTaskbar = True
-            Show()
             BringToFront()
             Activate()
             Exit Sub

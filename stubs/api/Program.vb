@@ -22,7 +22,8 @@ Module Program
             Try
                 Обробити(ctx)
             Catch ex As Exception
-                Відповісти(ctx, 500, New JObject(New JProperty("error", ex.Message)))
+                Console.WriteLine("error: " & ex.Message)
+                ctx.Response.Abort()
             End Try
         Loop
     End Sub

@@ -1,0 +1,162 @@
+Imports Freelancehunt.My
+
+Public Class ГоловнеВікноTests
+
+    <Fact>
+    Sub J1_ГоловнеВікноПоказуєПрофільІЗберігаєРозташування()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 Assert.Equal("512", f.rating.Text)
+                 Assert.Equal("25", f.completed_projects.Text)
+                 Assert.True(f.view_count.Visible)
+                 Assert.Equal("ivan_petrenko", Glb.Login)
+                 f.Size = New Drawing.Size(700, 500)
+                 f.Close()
+                 Assert.Equal(New Drawing.Size(700, 500), MySettings.Default.WindowSize)
+                 Dim наступне As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 наступне.Show()
+                 Assert.Equal(New Drawing.Size(700, 500), наступне.Size)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J3_МоваAPIЙдеВЗаголовкуAcceptLanguage()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 f.en.PerformClick()
+                 FreelancehuntAPI.MyProfile()
+                 f.uk.PerformClick()
+                 FreelancehuntAPI.MyProfile()
+                 Dim рядки As List(Of String) = Запити()
+                 Assert.Equal("GET /v2/my/profile en", рядки(рядки.Count - 2))
+                 Assert.Equal("GET /v2/my/profile uk", рядки.Last())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J4_ВибраніВікнаВідкриваютьсяПриНаступномуЗапуску()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 f.ПошукToolStripMenuItem1.PerformClick()
+                 f.ЛистуванняToolStripMenuItem.PerformClick()
+                 f.Close()
+                 MyProject.Forms.MDIForm.Show()
+                 Assert.True(MyProject.Forms.Form1.Visible)
+                 Assert.True(MyProject.Forms.Threads.Visible)
+                 Assert.True(MyProject.Forms.MDIForm.ПошукToolStripMenuItem1.Checked)
+                 MyProject.Forms.MDIForm.ПошукToolStripMenuItem1.PerformClick()
+                 Assert.False(MySettings.Default.fw)
+                 Assert.True(MySettings.Default.mw)
+                 Assert.False(MySettings.Default.sw)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J5_ВікнаРозташовуютьсяКаскадомГоризонтальноІВертикально()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 f.ПошукToolStripMenuItem.PerformClick()
+                 f.ЛToolStripMenuItem.PerformClick()
+                 Dim a As Form = MyProject.Forms.Form1, b As Form = MyProject.Forms.Threads
+                 f.ВертикальноToolStripMenuItem.PerformClick()
+                 Assert.Equal(a.Top, b.Top)
+                 Assert.NotEqual(a.Left, b.Left)
+                 f.ГоризонтальноToolStripMenuItem.PerformClick()
+                 Assert.Equal(a.Left, b.Left)
+                 Assert.NotEqual(a.Top, b.Top)
+                 f.КаскадToolStripMenuItem.PerformClick()
+                 Assert.NotEqual(a.Left, b.Left)
+                 Assert.NotEqual(a.Top, b.Top)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J16_ПеревіркаЗТреюПовідомляєЛишеПроЗміненуСтрічку()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 FreelancehuntAPI.ThreadMessagesMarkAsRead("201")
+                 Dim сповіщення As New List(Of String)
+                 AddHandler f.NotifyIcon1.BalloonTipShown, Sub() сповіщення.Add("показано")
+                 f.ToolStripMenuItem1.PerformClick()
+                 Assert.NotEmpty(сповіщення)
+                 Assert.NotEqual("", MySettings.Default.feed_hash)
+                 сповіщення.Clear()
+                 Запити()
+                 f.ToolStripMenuItem1.PerformClick()
+                 Assert.Contains("GET /v2/my/feed uk", Запити())
+                 Assert.Empty(сповіщення)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J17_ПроПрограмуТаКлавіатурніКомбінації()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 Dim заголовок As String = Nothing, комбінації As String = Nothing
+                 КолиВідкриється(Function(x) TypeOf x Is Freelancehunt.FormAbout, Sub(x)
+                                                                                     заголовок = DirectCast(x, Freelancehunt.FormAbout).Label1.Text
+                                                                                     DirectCast(x, Freelancehunt.FormAbout).OK_Button.PerformClick()
+                                                                                 End Sub)
+                 f.ПроПрограмуToolStripMenuItem.PerformClick()
+                 Assert.Equal("Freelancehunt", заголовок)
+                 КолиВідкриється(Function(x) TypeOf x Is Freelancehunt.KeyForm, Sub(x)
+                                                                                   комбінації = DirectCast(x, Freelancehunt.KeyForm).Label1.Text
+                                                                                   x.Close()
+                                                                               End Sub)
+                 f.КлавіатурніКомбінаціToolStripMenuItem.PerformClick()
+                 Assert.Contains("Ctrl + 3", комбінації)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J18_ТрейХоваєІПоказуєВікнаТаЗавершуєПрограму()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 f.ЛToolStripMenuItem.PerformClick()
+                 Dim подвійний = GetType(Freelancehunt.MDIForm).GetMethod("NotifyIcon1_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                 подвійний.Invoke(f, {f.NotifyIcon1, EventArgs.Empty})
+                 Assert.False(f.Visible)
+                 Assert.False(MyProject.Forms.Threads.Visible)
+                 подвійний.Invoke(f, {f.NotifyIcon1, EventArgs.Empty})
+                 Assert.True(f.Visible)
+                 Assert.True(Чекати(Function() MyProject.Forms.Threads.Visible, 3000))
+                 f.Size = New Drawing.Size(640, 480)
+                 f.ToolStripMenuItem2.PerformClick()
+                 Assert.False(f.Visible)
+                 Assert.Equal(New Drawing.Size(640, 480), MySettings.Default.WindowSize)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J19_НедоступнийСерверДаєСповіщенняБезЗапиту()
+        НаUI(Sub()
+                 Dim сповіщення As New List(Of String)
+                 AddHandler FreelancehuntAPI.ПоказатиСповіщенняЧерезNotifyIcon, Sub(t, title, text, icon) сповіщення.Add(text)
+                 MySettings.Default("APIUrl") = "http://127.0.0.1:9/v2/"
+                 Assert.Null(FreelancehuntAPI.CreateRequest("my/profile", "GET"))
+                 Assert.Contains("недоступний", сповіщення.Single())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J19_ВідмоваСервераДаєСповіщенняІNothing()
+        НаUI(Sub()
+                 Dim сповіщення As New List(Of String)
+                 AddHandler FreelancehuntAPI.ПоказатиСповіщенняЧерезNotifyIcon, Sub(t, title, text, icon) сповіщення.Add(text)
+                 Assert.Null(FreelancehuntAPI.ЗавантажитиДаніПроВказанеОголошення("999"))
+                 Assert.Contains("404", сповіщення.Single())
+                 ЗберегтиКлюч("wrong-key")
+                 Assert.Null(FreelancehuntAPI.MyProfile())
+                 Assert.Contains("401", сповіщення.Last())
+                 Dim f As New Freelancehunt.FormWithProjectDescription("999")
+                 Assert.True(f.IsDisposed)
+             End Sub)
+    End Sub
+End Class
