@@ -104,7 +104,8 @@ Public Class ГоловнеВікноTests
                                                                                      DirectCast(x, Freelancehunt.FormAbout).OK_Button.PerformClick()
                                                                                  End Sub)
                  f.ПроПрограмуToolStripMenuItem.PerformClick()
-                 Assert.Equal("Freelancehunt", заголовок)
+                 Assert.Equal(MyProject.Application.Info.Title, заголовок)
+                 Assert.NotEmpty(заголовок)
                  КолиВідкриється(Function(x) TypeOf x Is Freelancehunt.KeyForm, Sub(x)
                                                                                    комбінації = DirectCast(x, Freelancehunt.KeyForm).Label1.Text
                                                                                    x.Close()

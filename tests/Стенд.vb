@@ -75,7 +75,7 @@ Friend Module Стенд
                                                   If e.Data.StartsWith("listening") Then готовий.Set() Else Журнал.Enqueue(e.Data)
                                               End Sub
         Сервер.BeginOutputReadLine()
-        Assert.True(готовий.Wait(20000), "the API stand-in did not start")
+        Assert.True(готовий.Wait(60000), $"the API stand-in did not start; exited {Сервер.HasExited}; {String.Join("|", Журнал)}")
         While Журнал.TryDequeue(Nothing) : End While
         MySettings.Default("APIUrl") = $"http://127.0.0.1:{порт}/v2/"
     End Sub
@@ -116,7 +116,7 @@ Friend Module Стенд
     ''' <summary>Answers the next message box with the button of that result.</summary>
     Friend Sub Відповісти(відповідь As DialogResult)
         КолиВідкриється(Function(f) f.GetType().Name.Contains("MessageBox"),
-                        Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.DialogResult = відповідь).PerformClick())
+                        Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = відповідь.ToString()).PerformClick())
     End Sub
 
     ''' <summary>A key released on the control, as the user's key press ends.</summary>

@@ -9,6 +9,7 @@
 ' are not here are ignored.
 Imports System.Reflection
 Imports System.Runtime.Remoting
+Imports System.Runtime.Remoting.Activation
 Imports System.Runtime.Remoting.Messaging
 Imports System.Runtime.Remoting.Proxies
 
@@ -44,6 +45,8 @@ Namespace Mono.WebKit
         End Function
 
         Public Overrides Function Invoke(msg As IMessage) As IMessage
+            ' new WebBrowser runs its constructor through the proxy too.
+            If TypeOf msg Is IConstructionCallMessage Then Return Services.EnterpriseServicesHelper.CreateConstructionReturnMessage(msg, GetTransparentProxy())
             Dim виклик As IMethodCallMessage = DirectCast(msg, IMethodCallMessage)
             Dim метод As MethodInfo = Ціль.GetType().GetMethod(виклик.MethodName, DirectCast(виклик.MethodSignature, Type()))
             Try
