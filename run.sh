@@ -7,6 +7,7 @@
 set -eo pipefail
 cd "$(dirname "$0")"
 export MONO_BROWSER_ENGINE=webkit BROWSER="$PWD/stubs/browser"
+export ALSA_CONFIG_PATH="/usr/share/alsa/alsa.conf:$PWD/stubs/asound.conf"
 
 packages="mono-devel libmono-system-windows-forms4.0-cil libmono-webbrowser4.0-cil xvfb xauth xdg-utils gcc"
 if ! dpkg -s $packages >/dev/null 2>&1; then
@@ -29,7 +30,7 @@ test)
     export FH_CREDENTIALS="$PWD/tests/bin/credentials" FH_BROWSER_LOG="$PWD/tests/bin/browser.log"
     cd tests/bin
     rm -f results.xml
-    xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe Freelancehunt.Tests.dll \
+    timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe Freelancehunt.Tests.dll \
         -noshadow -noappdomain -parallel none -xml results.xml "${@:2}" 2>&1 | grep --line-buffered -v "^ALSA\|X locale" || true
     python3 - <<'PY'
 import xml.etree.ElementTree as E

@@ -52,6 +52,8 @@ Friend Module Стенд
 
     ''' <summary>Closes every form and drops the handlers that closed forms left on the modules' events.</summary>
     Private Sub Прибрати()
+        ' Requests that the forms' background workers still make go to this test's stand-in.
+        Почекати(500)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
