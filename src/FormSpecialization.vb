@@ -158,7 +158,8 @@ Public Class FormSpecialization
             End If
             If String.IsNullOrEmpty(id) Then Return
             Dim f As New FormWithProjectDescription(id)
-            f.Show()
+            ' An empty answer has already closed, and so disposed, the window.
+            If Not f.IsDisposed Then f.Show()
         Else
             OpenInBrowser(o.attributes.ad_url)
         End If

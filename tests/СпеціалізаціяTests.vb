@@ -5,7 +5,7 @@ Public Class СпеціалізаціяTests
     Private Shared Function Відкрити() As Freelancehunt.FormSpecialization
         Dim f As Freelancehunt.FormSpecialization = MyProject.Forms.FormSpecialization
         f.Show()
-        Assert.True(Чекати(Function() f.ListView1.Items.Count = 3))
+        Assert.True(Чекати(Function() f.ListView1.Items.Count = 4))
         Return f
     End Function
 
@@ -47,12 +47,25 @@ Public Class СпеціалізаціяTests
                  Dim сповіщення As Integer
                  AddHandler f.NotifyIcon1.BalloonTipShown, Sub() сповіщення += 1
                  f.Show()
-                 Assert.True(Чекати(Function() f.ListView1.Items.Count = 3))
+                 Assert.True(Чекати(Function() f.ListView1.Items.Count = 4))
                  Assert.Equal(3, сповіщення)
                  f.Button1.PerformClick()
                  Почекати()
                  Assert.Equal(3, сповіщення)
-                 Assert.Equal(3, f.ListView1.Items.Count)
+                 Assert.Equal(4, f.ListView1.Items.Count)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J19_ЗнятеОголошенняДаєСповіщенняБезВікна()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.FormSpecialization = Відкрити()
+                 Dim сповіщення As New List(Of String)
+                 AddHandler FreelancehuntAPI.ПоказатиСповіщенняЧерезNotifyIcon, Sub(t, title, text, icon) сповіщення.Add(text)
+                 f.ListView1.Items(3).Selected = True
+                 Натиснути(f.ListView1, Keys.Enter)
+                 Assert.Contains("404", сповіщення.Single())
+                 Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) TypeOf x Is Freelancehunt.FormWithProjectDescription)
              End Sub)
     End Sub
 
