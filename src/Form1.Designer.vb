@@ -47,7 +47,7 @@ Partial Class Form1
         Me.ListView2.FullRowSelect = True
         Me.ListView2.HideSelection = False
         Me.ListView2.Name = "ListView2"
-        Me.ListView2.Size = New System.Drawing.Size(200, 336)
+        Me.ListView2.Size = New System.Drawing.Size(150, 336)
         Me.ListView2.TabIndex = 0
         Me.ListView2.UseCompatibleStateImageBehavior = False
         Me.ListView2.View = System.Windows.Forms.View.Details
@@ -55,7 +55,7 @@ Partial Class Form1
         'ColumnHeader4
         '
         Me.ColumnHeader4.Text = "Навички"
-        Me.ColumnHeader4.Width = 176
+        Me.ColumnHeader4.Width = 126
         '
         'ListView1
         '
