@@ -379,7 +379,7 @@ Public Class FormSpecialization
     End Sub
 
     ''' <summary>
-    ''' Reads the my/feed JSON, tells the user through n when there are new items, stores the hash and
+    ''' Reads the my/feed JSON, tells the user through NotifyIcon1 when there are new items, stores the hash and
     ''' returns the feed without the items from "freelancehunt"; Nothing for an empty feed. MDIForm
     ''' uses it with its own tray icon.
     ''' </summary>
