@@ -57,9 +57,7 @@ Friend Module Стенд
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
-        For Each поле As String In {"ПоказатиСповіщенняЧерезNotifyIconEvent"}
-            GetType(Freelancehunt.MDIForm).Assembly.GetType("Freelancehunt.FreelancehuntAPI").GetField(поле, BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
-        Next
+        GetType(FreelancehuntAPI).GetField("ПоказатиСповіщенняЧерезNotifyIconEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         GetType(Glb).GetField("ЄНовіПовідомленняEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         If Сервер IsNot Nothing AndAlso Not Сервер.HasExited Then Сервер.Kill()
     End Sub

@@ -89,14 +89,14 @@ Namespace Mono.WebKit
 
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
             Вікно = Windows.Forms.Control.FromHandle(handle)
-            Док.LoadHtml(Обгорнути(""))
+            Док.LoadHtml(ЦілаСторінка(""))
             Return True
         End Function
 
         ''' <summary>Loads html as the new document, then raises the load events after the caller returns.</summary>
         Public Sub Render(html As String)
             Dim новий As New HtmlDocument
-            новий.LoadHtml(Обгорнути(html))
+            новий.LoadHtml(ЦілаСторінка(html))
             Док = новий
             If Вікно Is Nothing Then Return
             Вікно.BeginInvoke(New Action(
@@ -108,7 +108,7 @@ Namespace Mono.WebKit
         End Sub
 
         ''' <summary>HtmlAgilityPack adds no html and body elements to a fragment.</summary>
-        Private Shared Function Обгорнути(html As String) As String
+        Private Shared Function ЦілаСторінка(html As String) As String
             If html.IndexOf("<html", StringComparison.OrdinalIgnoreCase) >= 0 Then Return html
             Return "<html><head></head><body>" & html & "</body></html>"
         End Function
