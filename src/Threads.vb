@@ -168,7 +168,9 @@ Public Class Threads
             For j = objThreads.data.Count - 1 To 0 Step -1
                 If objThreads.data(j).id = id Then
                     objThreads.data.RemoveAt(j)
-                    TreeView1.Nodes.RemoveByKey(id)
+                    For Each n As TreeNode In TreeView1.Nodes.Find(id, True)
+                        n.Remove()
+                    Next
                     Exit For
                 End If
             Next
@@ -204,10 +206,8 @@ Public Class Threads
             If objThreads.data(i).id = idВибраногоTreeNode Then
                 If FreelancehuntAPI.ThreadMessagesMarkAsRead(idВибраногоTreeNode) Then
                     objThreads.data(i).attributes.is_unread = False
-                    For j = 0 To TreeView1.Nodes.Count - 1
-                        If Not IsNothing(TreeView1.Nodes(j).Tag) AndAlso TreeView1.Nodes(j).Tag.ToString = idВибраногоTreeNode Then
-                            TreeView1.Nodes(j).NodeFont = New Font(TreeView1.Font, FontStyle.Regular)
-                        End If
+                    For Each n As TreeNode In TreeView1.Nodes.Find(idВибраногоTreeNode, True)
+                        n.NodeFont = New Font(TreeView1.Font, FontStyle.Regular)
                     Next
                 End If
                 Exit For
@@ -256,10 +256,8 @@ Public Class Threads
         ВідправитиПовідомлення()
     End Sub
     Private Sub ЗреагуватиНаНовеПовідомлення(id As String)
-        For i = 0 To TreeView1.Nodes.Count - 1
-            If Not IsNothing(TreeView1.Nodes(i).Tag) AndAlso TreeView1.Nodes(i).Tag.ToString = id Then
-                TreeView1.Nodes(i).NodeFont = New Font(TreeView1.Font, FontStyle.Bold)
-            End If
+        For Each n As TreeNode In TreeView1.Nodes.Find(id, True)
+            n.NodeFont = New Font(TreeView1.Font, FontStyle.Bold)
         Next
     End Sub
     Private Sub ПереглянутиНаFreelancehuntToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ПереглянутиНаFreelancehuntToolStripMenuItem.Click

@@ -14,8 +14,13 @@ Public Class ЛистуванняTests
         Return f
     End Function
 
+    ''' <summary>The thread's node, at the top by subject or under its participant otherwise.</summary>
+    Private Shared Function Вузол(f As Freelancehunt.Threads, id As String) As TreeNode
+        Return f.TreeView1.Nodes.Find(id, True).FirstOrDefault()
+    End Function
+
     Private Shared Function Вибрати(f As Freelancehunt.Threads, id As String, Optional клавіша As Keys = Keys.Down) As TreeNode
-        f.TreeView1.SelectedNode = f.TreeView1.Nodes(id)
+        f.TreeView1.SelectedNode = Вузол(f, id)
         Натиснути(f.TreeView1, клавіша)
         Return f.TreeView1.SelectedNode
     End Function
@@ -73,25 +78,25 @@ Public Class ЛистуванняTests
              End Sub)
     End Sub
 
-    <Fact>
-    Sub J11_ПереписказВидаляєтьсяЛишеПісляТак()
+    <Theory, InlineData(True), InlineData(False)>
+    Sub J11_ПереписказВидаляєтьсяЛишеПісляТак(за_темами As Boolean)
         НаUI(Sub()
-                 Dim f As Freelancehunt.Threads = Відкрити(True)
+                 Dim f As Freelancehunt.Threads = Відкрити(за_темами)
                  Відповісти(DialogResult.No)
                  Вибрати(f, "202", Keys.Delete)
-                 Assert.NotNull(f.TreeView1.Nodes("202"))
+                 Assert.NotNull(Вузол(f, "202"))
                  Відповісти(DialogResult.Yes)
                  Вибрати(f, "202", Keys.Delete)
-                 Assert.Null(f.TreeView1.Nodes("202"))
+                 Assert.Null(Вузол(f, "202"))
                  Assert.Null(Тред("202"))
                  Assert.NotNull(Тред("203"))
              End Sub)
     End Sub
 
-    <Fact>
-    Sub J12_ПереписказПозначаєтьсяПрочитаною()
+    <Theory, InlineData(True), InlineData(False)>
+    Sub J12_ПереписказПозначаєтьсяПрочитаною(за_темами As Boolean)
         НаUI(Sub()
-                 Dim f As Freelancehunt.Threads = Відкрити(True)
+                 Dim f As Freelancehunt.Threads = Відкрити(за_темами)
                  Dim n As TreeNode = Вибрати(f, "201")
                  ВідкритиМеню(f)
                  Assert.True(f.ToolStripMenuItem2.Available)
@@ -135,11 +140,11 @@ Public Class ЛистуванняTests
              End Sub)
     End Sub
 
-    <Fact>
-    Sub J15_ТрейПеревіряєНовіПовідомлення()
+    <Theory, InlineData(True), InlineData(False)>
+    Sub J15_ТрейПеревіряєНовіПовідомлення(за_темами As Boolean)
         НаUI(Sub()
-                 Dim f As Freelancehunt.Threads = Відкрити(True)
-                 Dim n As TreeNode = f.TreeView1.Nodes("201")
+                 Dim f As Freelancehunt.Threads = Відкрити(за_темами)
+                 Dim n As TreeNode = Вузол(f, "201")
                  n.NodeFont = New Font(f.TreeView1.Font, FontStyle.Regular)
                  Dim нові As New List(Of String)
                  AddHandler Glb.ЄНовіПовідомлення, Sub(id) нові.Add(id)
