@@ -249,22 +249,21 @@ Public Class MDIForm
             Exit Sub
         End If
 
-        ' Children are hidden before the main form and the taskbar button is removed, so the tray
-        ' icon is the only way back.
+        ' Children are hidden before the main form, so the tray icon is the only way back. The
+        ' taskbar button goes with the hidden window; changing ShowInTaskbar instead would, under
+        ' Mono, recreate the windows and raise their Load again.
         If Visible Then
             Dim i As Integer
             For i = 0 To MdiChildren.Length - 1
                 MdiChildren(i).Hide()
             Next i
-            Me.ShowInTaskbar = False
             Hide()
             Exit Sub
         End If
-        ' The taskbar button comes back first: changing ShowInTaskbar recreates the window, and under
-        ' Mono that hides the children again. Then the children are shown and the main form activated.
+        ' The main form comes back first (under Mono, children shown in a hidden parent stay
+        ' hidden), then the children are shown and the main form activated.
         If Not Visible Then
             Dim i As Integer
-            ShowInTaskbar = True
             Show()
             For i = 0 To MdiChildren.Length - 1
                 MdiChildren(i).Show()
