@@ -220,6 +220,14 @@ Public Class MDIForm
             My.Settings.WindowLocation = Location
             My.Settings.WindowState = WindowState
         End If
+        ' Disposing the icon removes it from the tray now; left to the finalizer, under Mono it is
+        ' disposed after the connection to X is gone.
+        NotifyIcon1.Dispose()
+    End Sub
+
+    ''' <summary>The other windows, FormSpecialization among them, close as on the tray's Завершити програму.</summary>
+    Private Sub MDIForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Application.Exit()
     End Sub
 
     ''' <summary>

@@ -17,6 +17,10 @@ Public Class ГоловнеВікноTests
                  Dim наступне As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
                  наступне.Show()
                  Assert.Equal(New Drawing.Size(700, 500), наступне.Size)
+                 наступне.МояСпеціалізаціяToolStripMenuItem.PerformClick()
+                 Dim спеціалізація As Form = MyProject.Forms.FormSpecialization
+                 наступне.Close()
+                 Assert.True(спеціалізація.IsDisposed)
              End Sub)
     End Sub
 
