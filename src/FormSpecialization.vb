@@ -332,7 +332,9 @@ Public Class FormSpecialization
 
 
     Private Sub ЗреагуватиНаСповіщенняЧерезNotifyIcon(timeout As Integer, tipTitle As String, tipText As String, tipIcon As ToolTipIcon)
-        NotifyIcon1.ShowBalloonTip(timeout, tipTitle, tipText, tipIcon)
+        ' A request in a BackgroundWorker raises the notice on its thread; the balloon is a window,
+        ' so it is shown from this form's thread.
+        BeginInvoke(Sub() NotifyIcon1.ShowBalloonTip(timeout, tipTitle, tipText, tipIcon))
     End Sub
 
 #End Region

@@ -155,6 +155,22 @@ Public Class ГоловнеВікноTests
     End Sub
 
     <Fact>
+    Sub J19_СповіщенняФоновогоЗапитуПоказуєтьсяВПотоціВікна()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 MySettings.Default("APIUrl") = "http://127.0.0.1:9/v2/"
+                 f.ЛToolStripMenuItem.PerformClick()
+                 Dim кулька As Form = Nothing
+                 Assert.True(Чекати(Function()
+                                        кулька = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name.Contains("Balloon"))
+                                        Return кулька IsNot Nothing
+                                    End Function))
+                 Assert.False(кулька.InvokeRequired)
+             End Sub)
+    End Sub
+
+    <Fact>
     Sub J19_ВідмоваСервераДаєСповіщенняІNothing()
         НаUI(Sub()
                  Dim сповіщення As New List(Of String)
