@@ -36,6 +36,17 @@ Public Class ГоловнеВікноTests
                  Dim рядки As List(Of String) = Запити()
                  Assert.Equal("GET /v2/my/profile en", рядки(рядки.Count - 2))
                  Assert.Equal("GET /v2/my/profile uk", рядки.Last())
+                 ' A start that saves its settings with no language chosen, then the next start; a chosen language stays.
+                 ' Mono's settings provider names the user.config it keeps.
+                 Dim файл = GetType(System.Configuration.LocalFileSettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider").GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+                 IO.File.Delete(файл.GetValue(Nothing))
+                 Dim перший As New MySettings
+                 Assert.Equal("uk", перший.APILang)
+                 перший.Save()
+                 Assert.Equal("uk", New MySettings().APILang)
+                 Dim другий As New MySettings With {.APILang = "en"}
+                 другий.Save()
+                 Assert.Equal("en", New MySettings().APILang)
              End Sub)
     End Sub
 
