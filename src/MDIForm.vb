@@ -14,6 +14,13 @@ Public Class MDIForm
         InitializeComponent()
         ' Lisää kaikki InitializeComponent-kutsun jälkeiset alustukset.
         AddHandler SystemEvents.UserPreferenceChanged, AddressOf UserPreferenceChanged_Event_handler
+        ' Mono takes a menu item's shortcut only when it is set on an item that has its place on the
+        ' strip; InitializeComponent sets them before the strip's layout, so they are set again.
+        For Each пункт As ToolStripMenuItem In {ПошукToolStripMenuItem, МояСпеціалізаціяToolStripMenuItem, ЛToolStripMenuItem}
+            Dim клавіші As Keys = пункт.ShortcutKeys
+            пункт.ShortcutKeys = Keys.None
+            пункт.ShortcutKeys = клавіші
+        Next
     End Sub
 
     ''' <summary>

@@ -90,6 +90,21 @@ Public Class ГоловнеВікноTests
     End Sub
 
     <Fact>
+    Sub J6_J8_J9_CtrlЦифраВідкриваєВікно()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
+                 f.Show()
+                 Dim клавіші = GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                 For Each цифра As Keys In {Keys.D1, Keys.D2, Keys.D3}
+                     Assert.True(клавіші.Invoke(f, {Message.Create(f.Handle, &H100, IntPtr.Zero, IntPtr.Zero), Keys.Control Or цифра}))
+                 Next
+                 Assert.True(MyProject.Forms.Form1.Visible)
+                 Assert.True(MyProject.Forms.FormSpecialization.Visible)
+                 Assert.True(MyProject.Forms.Threads.Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
     Sub J16_ПеревіркаЗТреюПовідомляєЛишеПроЗміненуСтрічку()
         НаUI(Sub()
                  Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
