@@ -38,8 +38,8 @@ Public Class ГоловнеВікноTests
                  Assert.Equal("GET /v2/my/profile uk", рядки.Last())
                  ' A start that saves its settings with no language chosen, then the next start; a chosen language stays.
                  ' Mono's settings provider names the user.config it keeps.
-                 Dim файл = GetType(System.Configuration.LocalFileSettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider").GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
-                 IO.File.Delete(файл.GetValue(Nothing))
+                 Dim файл As String = GetType(System.Configuration.LocalFileSettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider").GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+                 IO.File.Delete(файл)
                  Dim перший As New MySettings
                  Assert.Equal("uk", перший.APILang)
                  перший.Save()
