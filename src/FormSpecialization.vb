@@ -69,8 +69,7 @@ Public Class FormSpecialization
     ''' item resets the index to 0.
     ''' </summary>
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
-        ' A newer, shorter feed can replace the data while a chain is still running, leaving the
-        ' index past the end.
+        ' A load left from an earlier feed's chain finds the index past the end of an empty one.
         If індексОголошенняВСписку > оголошення.data.Count - 1 Then
             Exit Sub
         End If
@@ -167,6 +166,8 @@ Public Class FormSpecialization
 
     Private Sub ЗреагуватиНаОголошення(оголошення As Feed, чи_є_нові_оголошення As Boolean)
         Me.оголошення = оголошення
+        ' Rows of the new feed start from its first item, also when a chain of the old one ran.
+        індексОголошенняВСписку = 0
         With ListView1
             .BeginUpdate()
             .Items.Clear()

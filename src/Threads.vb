@@ -52,10 +52,12 @@ Public Class Threads
             Next
         Else
             For i = 0 To objThreads.data.Count - 1
+                If IsNothing(objThreads.data(i).attributes.participants) Then Continue For
                 If Not dic.ContainsKey(objThreads.data(i).attributes.participants.from.login) Then _
                     dic.Add(objThreads.data(i).attributes.participants.from.login, New Generic.List(Of MyJSON.Threads.ThreadObjectClass))
             Next
             For j = 0 To objThreads.data.Count - 1
+                If IsNothing(objThreads.data(j).attributes.participants) Then Continue For
                 If dic(objThreads.data(j).attributes.participants.from.login).Contains(objThreads.data(j)) Then Continue For
                 dic(objThreads.data(j).attributes.participants.from.login).Add(objThreads.data(j))
             Next
@@ -115,7 +117,7 @@ Public Class Threads
         Dim html$
         Dim s$ = FreelancehuntAPI.ThreadMessagesList(id)
         If String.IsNullOrEmpty(s) Then Exit Sub
-        My.Computer.FileSystem.WriteAllText("c:\rad22.json", s, False)
+        My.Computer.FileSystem.WriteAllText(IO.Path.Combine(IO.Path.GetTempPath, "rad22.json"), s, False)
         Dim ser = New DataContractJsonSerializer(GetType(MyJSON.Threads.Messages))
         Dim ms As MyJSON.Threads.Messages = ser.ReadObject(New MemoryStream(System.Text.Encoding.UTF8.GetBytes(s)))
         ms.data.Reverse()
@@ -233,7 +235,7 @@ Public Class Threads
             Exit Sub
         End If
         Dim id$ = e.Result
-        If Not String.IsNullOrEmpty(id) AndAlso Not IsNothing(WebBrowser1.Document.GetElementById("threadid")) AndAlso WebBrowser1.Document.GetElementById("threadid").GetAttribute("name") = id Then
+        If Not String.IsNullOrEmpty(id) AndAlso Not IsNothing(WebBrowser1.Document) AndAlso Not IsNothing(WebBrowser1.Document.GetElementById("threadid")) AndAlso WebBrowser1.Document.GetElementById("threadid").GetAttribute("name") = id Then
             Dim f11 = WebBrowser1.Document.Body
             f11.InnerHtml = f11.InnerHtml & "<TABLE width='100%'><TBODY><TR bgcolor='#EEEFE1'><TD align=center>Я</TD><TD align=right><TT>" & System.DateTime.Now.ToString & "</TT></TD></TR><TR><TD colspan=2><P>" & ЗамінитиЗарезервованіВHTMLСимволи(ExtTextBox1.Text) & "</P></TD></TR></TBODY></TABLE>"
             ПрокрутитиОбговоренняДоНайновішогоПовідомлення()

@@ -56,11 +56,32 @@ Public Class ЛистуванняTests
                  Assert.True(MySettings.Default.threads_by_subject)
                  Assert.Equal({"Сайт для кав'ярні", "Доопрацювання магазину", "Без теми"}, f.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                  Assert.Equal("olena_k", f.TreeView1.Nodes(0).Nodes(0).Text)
+                 ' A working folder that can't be written to, as a system drive's root for a user.
+                 Dim папка As String = Environment.CurrentDirectory
+                 Environment.CurrentDirectory = "/proc"
                  Вибрати(f, "201", Keys.Enter)
+                 Environment.CurrentDirectory = папка
                  Assert.True(Чекати(Function() Документ(f).Contains("Коли зможете")))
                  Dim html As String = Документ(f)
                  Assert.True(html.IndexOf("Вітаю!") < html.IndexOf("Так, готовий") AndAlso html.IndexOf("Так, готовий") < html.IndexOf("Коли зможете"))
                  Assert.Contains(">Я<", html)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub J9_ПереписказБезУчасниківНеЗаважаєГрупуватиЗаУчасниками()
+        НаUI(Sub()
+                 Dim seed As String = IO.Path.GetTempFileName()
+                 IO.File.WriteAllText(seed, "{""profile"": {""id"": ""1001"", ""type"": ""freelancer"", ""attributes"": {""login"": ""ivan_petrenko""}}, ""threads"": [" &
+                     "{""id"": ""301"", ""attributes"": {""subject"": ""Без учасників""}}, " &
+                     "{""id"": ""302"", ""attributes"": {""subject"": ""Кошторис"", ""participants"": {""from"": {""login"": ""olena_k""}, ""to"": {""login"": ""ivan_petrenko""}}}}]}")
+                 ЗапуститиСервер(Ключ, seed)
+                 Dim f As Freelancehunt.Threads = Відкрити(True)
+                 Assert.Equal({"Без учасників", "Кошторис"}, f.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.CheckBox1, {EventArgs.Empty})
+                 Assert.Equal({"olena_k"}, f.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                 Assert.Equal("Кошторис", f.TreeView1.Nodes(0).Nodes(0).Text)
+                 IO.File.Delete(seed)
              End Sub)
     End Sub
 

@@ -57,6 +57,26 @@ Public Class СпеціалізаціяTests
     End Sub
 
     <Fact>
+    Sub J6_СтрічкаЩоПрийшлаПідЧасПоказуПоказуєтьсяВся()
+        НаUI(Sub()
+                 Dim f As Freelancehunt.FormSpecialization = MyProject.Forms.FormSpecialization
+                 Dim json As String = FreelancehuntAPI.МояСпеціалізація()
+                 ' The next check's feed arrives when two rows of the first are shown.
+                 AddHandler f.WebBrowser1.DocumentCompleted,
+                     Sub()
+                         If f.ListView1.Items.Count <> 2 OrElse json Is Nothing Then Return
+                         Dim прийшла As New ComponentModel.RunWorkerCompletedEventArgs(json, Nothing, False)
+                         json = Nothing
+                         GetType(Freelancehunt.FormSpecialization).GetMethod("bw2_RunWorkerCompleted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, прийшла})
+                     End Sub
+                 f.Show()
+                 Чекати(Function() json Is Nothing AndAlso f.ListView1.Items.Count = 4)
+                 Assert.Equal({"Сайт для кав'ярні olena_k", "Інтернет-магазин одягу petro_s", "Парсер цін petro_s", "Мобільний застосунок olena_k"},
+                              f.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) x.Text & " " & x.SubItems(1).Text))
+             End Sub)
+    End Sub
+
+    <Fact>
     Sub J19_ЗнятеОголошенняДаєСповіщенняБезВікна()
         НаUI(Sub()
                  Dim f As Freelancehunt.FormSpecialization = Відкрити()

@@ -60,15 +60,18 @@ Friend Module Стенд
         GetType(FreelancehuntAPI).GetField("ПоказатиСповіщенняЧерезNotifyIconEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         GetType(Glb).GetField("ЄНовіПовідомленняEvent", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         If Сервер IsNot Nothing AndAlso Not Сервер.HasExited Then Сервер.Kill()
+        Сервер = Nothing
     End Sub
 
-    Friend Sub ЗапуститиСервер(ключ As String)
+    ''' <summary>Starts the stand-in in place of the running one, with the data in the file seed when given.</summary>
+    Friend Sub ЗапуститиСервер(ключ As String, Optional seed As String = "")
+        If Сервер IsNot Nothing AndAlso Not Сервер.HasExited Then Сервер.Kill()
         Dim вільний As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         вільний.Start()
         Dim порт As Integer = DirectCast(вільний.LocalEndpoint, Net.IPEndPoint).Port
         вільний.Stop()
         Dim exe As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "api", "FreelancehuntApiStub.exe")
-        Сервер = Process.Start(New ProcessStartInfo("mono", $"""{exe}"" {порт} {ключ}") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Сервер = Process.Start(New ProcessStartInfo("mono", $"""{exe}"" {порт} {ключ} {seed}") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim готовий As New ManualResetEventSlim
         AddHandler Сервер.OutputDataReceived, Sub(s, e)
                                                   If e.Data Is Nothing Then Return

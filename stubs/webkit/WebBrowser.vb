@@ -93,7 +93,10 @@ Namespace Mono.WebKit
             Return True
         End Function
 
-        ''' <summary>Loads html as the new document, then raises the load events after the caller returns.</summary>
+        ''' <summary>
+        ''' Loads html as the new document, then raises the load events after the caller returns; a newer
+        ''' document drops them, as a browser stops the load of a page that it leaves.
+        ''' </summary>
         Public Sub Render(html As String)
             Dim новий As New HtmlDocument
             новий.LoadHtml(ЦілаСторінка(html))
@@ -101,6 +104,7 @@ Namespace Mono.WebKit
             If Вікно Is Nothing Then Return
             Вікно.BeginInvoke(New Action(
                 Sub()
+                    If Док IsNot новий Then Return
                     RaiseEvent LoadStarted(Me, New LoadStartedEventArgs("about:blank", ""))
                     RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs("about:blank"))
                     RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs("about:blank"))
