@@ -37,6 +37,7 @@ Partial Public Class ApiKeyRequestWindow
       ReDim bytBin((UserCredential.CredentialBlobSize - 1))
       Marshal.Copy(UserCredential.CredentialBlob, bytBin, 0, UserCredential.CredentialBlobSize)
       KeyStr = System.Text.Encoding.Unicode.GetString(bytBin)
+      WinAPI.CredFree(CredPtr)
     Else
       Dim ex As ComponentModel.Win32Exception = New ComponentModel.Win32Exception()
       If ex.NativeErrorCode <> 1168 Then ' 1168 == "Element not found"

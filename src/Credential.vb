@@ -35,7 +35,9 @@ Friend Module Credential
             Marshal.Copy(MayBeUserCredential.CredentialBlob, UserCredential, CInt(0), MayBeUserCredential.CredentialBlobSize)
             GetAPIKey = System.Text.Encoding.Unicode.GetString(UserCredential)
           Else
-            System.Windows.Forms.MessageBox.Show(ex.Message, "Виникла помилка під час спроби зчитати ключ для API", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' The second read's own error; 1168 means the key was left blank.
+            ex = New ComponentModel.Win32Exception()
+            If ex.NativeErrorCode <> 1168 Then System.Windows.Forms.MessageBox.Show(ex.Message, "Виникла помилка під час спроби зчитати ключ для API", MessageBoxButtons.OK, MessageBoxIcon.Error)
           End If
         End If
       Else

@@ -268,12 +268,12 @@ Public Class FormSpecialization
         Mkv(p.data.attributes.success_rate, success_rate)
         If p.data.attributes.is_plus_active Then
             plus_ends_at.Visible = True
+            Mkv(p.data.attributes.plus_ends_at, plus_ends_at)
             If Not IsNothing(p.data.attributes.plus_ends_at) Then
                 Dim t As Date
                 If Date.TryParse(p.data.attributes.plus_ends_at, t) Then plus_ends_at.Text = t.ToString
             End If
         End If
-        Mkv(p.data.attributes.plus_ends_at, plus_ends_at)
         Mkv(p.data.attributes.view_count, view_count)
     End Sub
 

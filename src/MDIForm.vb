@@ -191,7 +191,8 @@ Public Class MDIForm
     End Sub
 
     Private Sub Timer2_Tick(sender As System.Object, e As EventArgs) Handles Timer2.Tick
-        If Not IsNothing(FormSpecialization) Then
+        ' The default instance is made on first use; its field tells whether the window was opened.
+        If Not IsNothing(My.Forms.m_FormSpecialization) Then
             ПеревіритиЧиЄновіОголошенняПоСпеціалізації(True)
         Else
             ПеревіритиЧиЄновіОголошенняПоСпеціалізації(False)

@@ -227,7 +227,7 @@ Public Class Threads
         End If
     End Sub
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        e.Result = FreelancehuntAPI.AddMessageToTheThread(idВибраногоTreeNode, ExtTextBox1.Text)
+        e.Result = FreelancehuntAPI.AddMessageToTheThread(e.Argument(0), e.Argument(1))
     End Sub
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         If e.Error IsNot Nothing Then
@@ -252,7 +252,8 @@ Public Class Threads
         ВідправитиПовідомлення()
     End Sub
     Private Sub ВідправитиПовідомлення()
-        If Not BackgroundWorker2.IsBusy Then BackgroundWorker2.RunWorkerAsync()
+        ' The thread and the text are read here, on the UI thread, for the worker.
+        If Not BackgroundWorker2.IsBusy Then BackgroundWorker2.RunWorkerAsync({idВибраногоTreeNode, ExtTextBox1.Text})
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ВідправитиПовідомлення()
