@@ -106,13 +106,13 @@ Module FreelancehuntAPI
     ''' </summary>
     Public Function МояСпеціалізація() As String
 
-        Dim Чіеї As String = String.Empty
+        Dim Стрічка As String = String.Empty
         Dim Request As Net.HttpWebRequest = CreateRequest("my/feed", "GET", Nothing)
-        If IsNothing(Request) Then Return Чіеї
+        If IsNothing(Request) Then Return Стрічка
 
-        Чіеї = Read(Request)
+        Стрічка = Read(Request)
 
-        Return Чіеї
+        Return Стрічка
     End Function
 
     ''' <summary>Помічає прочитаними сповіщення про опублікування нових оголошень за вибранними критеріями фільтрування.</summary>
