@@ -31,7 +31,7 @@ Public Class FormSpecialization
         bw2.WorkerSupportsCancellation = True
     End Sub
 #End Region
-#Region "Обробити зміну системних нналаштувань"
+#Region "Обробити зміну системних налаштувань"
     Private Sub UserPreferenceChanged_Event_handler(ByVal sender As Object, ByVal e As UserPreferenceChangedEventArgs)
         ' Only Window-category changes reapply the system fonts.
         If e.Category = UserPreferenceCategory.Window Then ЗадатиШрифтиІКольори()
@@ -40,7 +40,7 @@ Public Class FormSpecialization
 
     Dim WithEvents bw2 As New BackgroundWorker
     Dim objIdRegExp = New Regex("\d+$", RegexOptions.IgnoreCase)
-    Dim індексОголошенняВСписку As Object = 0
+    Dim індексОголошенняВСписку As Integer = 0
 #Region "Події форми"
     Private Sub FormSpecialization_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AddHandler FreelancehuntAPI.ПоказатиСповіщенняЧерезNotifyIcon, AddressOf ЗреагуватиНаСповіщенняЧерезNotifyIcon
@@ -232,11 +232,11 @@ Public Class FormSpecialization
     ''' <summary>
     ''' Labels start hidden in the designer. A null value leaves its label hidden and unchanged.
     ''' </summary>
-    Private Shared Sub Mkv(a As String, l As ToolStripStatusLabel)
-        If Not IsNothing(a) Then
-            With l
+    Private Shared Sub ПоказатиЗначення(значення As String, мітка As ToolStripStatusLabel)
+        If Not IsNothing(значення) Then
+            With мітка
                 .Visible = True
-                .Text = a
+                .Text = значення
             End With
         End If
     End Sub
@@ -249,32 +249,32 @@ Public Class FormSpecialization
     ''' Fills the status bar's labels, named after the profile's fields, and remembers the login.
     ''' MDIForm uses it for its own status bar.
     ''' </summary>
-    Friend Shared Sub ЗавантажитиПрофіль(StatusStrip1 As StatusStrip)
+    Friend Shared Sub ЗавантажитиПрофіль(рядокСтану As StatusStrip)
         Dim s As String = FreelancehuntAPI.MyProfile
         If String.IsNullOrEmpty(s) Then Exit Sub
         Dim ser As New DataContractJsonSerializer(GetType(MyProfile))
         Dim p As MyProfile = DirectCast(ser.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(s))), MyProfile)
         If IsNothing(p) Then Exit Sub
         Glb.Login = p.data.attributes.login
-        Dim rating = StatusStrip1.Items("rating"), rating_position = StatusStrip1.Items("rating_position")
-        Dim positive_reviews = StatusStrip1.Items("positive_reviews"), negative_reviews = StatusStrip1.Items("negative_reviews")
-        Dim completed_projects = StatusStrip1.Items("completed_projects"), success_rate = StatusStrip1.Items("success_rate")
-        Dim plus_ends_at = StatusStrip1.Items("plus_ends_at"), view_count = StatusStrip1.Items("view_count")
-        Mkv(p.data.attributes.rating, rating)
-        Mkv(p.data.attributes.rating_position, rating_position)
-        Mkv(p.data.attributes.positive_reviews, positive_reviews)
-        Mkv(p.data.attributes.negative_reviews, negative_reviews)
-        Mkv(p.data.attributes.completed_projects, completed_projects)
-        Mkv(p.data.attributes.success_rate, success_rate)
+        Dim rating = рядокСтану.Items("rating"), rating_position = рядокСтану.Items("rating_position")
+        Dim positive_reviews = рядокСтану.Items("positive_reviews"), negative_reviews = рядокСтану.Items("negative_reviews")
+        Dim completed_projects = рядокСтану.Items("completed_projects"), success_rate = рядокСтану.Items("success_rate")
+        Dim plus_ends_at = рядокСтану.Items("plus_ends_at"), view_count = рядокСтану.Items("view_count")
+        ПоказатиЗначення(p.data.attributes.rating, rating)
+        ПоказатиЗначення(p.data.attributes.rating_position, rating_position)
+        ПоказатиЗначення(p.data.attributes.positive_reviews, positive_reviews)
+        ПоказатиЗначення(p.data.attributes.negative_reviews, negative_reviews)
+        ПоказатиЗначення(p.data.attributes.completed_projects, completed_projects)
+        ПоказатиЗначення(p.data.attributes.success_rate, success_rate)
         If p.data.attributes.is_plus_active Then
             plus_ends_at.Visible = True
-            Mkv(p.data.attributes.plus_ends_at, plus_ends_at)
+            ПоказатиЗначення(p.data.attributes.plus_ends_at, plus_ends_at)
             If Not IsNothing(p.data.attributes.plus_ends_at) Then
                 Dim t As Date
                 If Date.TryParse(p.data.attributes.plus_ends_at, t) Then plus_ends_at.Text = t.ToString
             End If
         End If
-        Mkv(p.data.attributes.view_count, view_count)
+        ПоказатиЗначення(p.data.attributes.view_count, view_count)
     End Sub
 
     Private Sub NotifyIcon1_DoubleClick(sender As Object, e As EventArgs) Handles NotifyIcon1.DoubleClick
@@ -382,11 +382,11 @@ Public Class FormSpecialization
     End Sub
 
     ''' <summary>
-    ''' Reads the my/feed JSON, tells the user through NotifyIcon1 when there are new items, stores the hash and
+    ''' Reads the my/feed JSON, tells the user through значок when there are new items, stores the hash and
     ''' returns the feed without the items from "freelancehunt"; Nothing for an empty feed. MDIForm
     ''' uses it with its own tray icon.
     ''' </summary>
-    Friend Shared Function ПеревіритиFeed(json As String, NotifyIcon1 As NotifyIcon, Optional ByRef чи_є_нові_оголошення As Boolean = False) As Feed
+    Friend Shared Function ПеревіритиFeed(json As String, значок As NotifyIcon, Optional ByRef чи_є_нові_оголошення As Boolean = False) As Feed
         Dim ser As New DataContractJsonSerializer(GetType(Feed))
         Dim f As Feed = DirectCast(ser.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(json))), Feed)
         If IsNothing(f) Then Return Nothing
@@ -402,14 +402,12 @@ Public Class FormSpecialization
             ' MD5 over UTF-16 bytes gives 16 bytes, written as 32 lowercase hex characters.
             Dim bytes As Byte() = md5Hash.ComputeHash(Encoding.Unicode.GetBytes(s))
             Dim sb As New StringBuilder
-            Dim i As Integer = 0
-            For i = 0 To bytes.Length - 1
+            For i As Integer = 0 To bytes.Length - 1
                 sb.Append(bytes(i).ToString("x2"))
             Next
             hash = sb.ToString
         End Using
 
-        Dim сомчик As StringComparer = StringComparer.OrdinalIgnoreCase
         ' With no stored hash, as on first run, the server's is_new flags decide instead. The
         ' beep and balloon repeat for each new item.
         If String.IsNullOrEmpty(My.Settings.feed_hash) Then
@@ -417,15 +415,15 @@ Public Class FormSpecialization
                 If f.data(i).attributes.is_new Then
                     чи_є_нові_оголошення = True
                     SystemSounds.Beep.Play()
-                    NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
+                    значок.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
                 End If
             Next
         Else
             ' The stored hash is compared without regard to case.
-            If 0 <> сомчик.Compare(hash, My.Settings.feed_hash) Then
+            If 0 <> StringComparer.OrdinalIgnoreCase.Compare(hash, My.Settings.feed_hash) Then
                 чи_є_нові_оголошення = True
                 SystemSounds.Beep.Play()
-                NotifyIcon1.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
+                значок.ShowBalloonTip(20000, "Freelancehunt", "Є нові оголошення", ToolTipIcon.Info)
             End If
         End If
         ' Removing from the end keeps the remaining indices valid.
