@@ -34,7 +34,7 @@ Partial Public Class ApiKeyRequestWindow
     Dim bytBin() As Byte
     If WinAPI.CredReadW(Freelancehunt.CredStoreApiKeyName, WinAPI.CredentialType.Generic, 0, CredPtr) Then
       UserCredential = CType(Marshal.PtrToStructure(CredPtr, GetType(WinAPI.Credential)), WinAPI.Credential)
-      ReDim bytBin((UserCredential.CredentialBlobSize - 1))
+      ReDim bytBin(UserCredential.CredentialBlobSize - 1)
       Marshal.Copy(UserCredential.CredentialBlob, bytBin, 0, UserCredential.CredentialBlobSize)
       KeyStr = System.Text.Encoding.Unicode.GetString(bytBin)
       WinAPI.CredFree(CredPtr)
@@ -71,7 +71,7 @@ Partial Public Class ApiKeyRequestWindow
     Else
       Dim newUserCredential As New WinAPI.Credential
       newUserCredential.Flags = 0
-      newUserCredential.Type = 1
+      newUserCredential.Type = WinAPI.CredentialType.Generic
       newUserCredential.TargetName = Freelancehunt.CredStoreApiKeyName
       newUserCredential.Comment = String.Empty
       ' The size counts only the UTF-16 bytes of the trimmed text, without the terminating null

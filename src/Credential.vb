@@ -14,12 +14,12 @@ Friend Module Credential
     GetAPIKey = String.Empty
     ' On success CredPtr points to memory owned by the credential API, which is released by
     ' CredFree at the end of the function.
-    If WinAPI.CredReadW(CredStoreApiKeyName, WinAPI.CredentialType.Generic, CByte(0), CredPtr) Then
+    If WinAPI.CredReadW(CredStoreApiKeyName, WinAPI.CredentialType.Generic, 0, CredPtr) Then
       MayBeUserCredential = CType(Marshal.PtrToStructure(CredPtr, GetType(WinAPI.Credential)), WinAPI.Credential)
       ' The blob size is in bytes of UTF-16 text. For example, a 32-character key gives 64 bytes
       ' and an array indexed 0 to 63.
       ReDim UserCredential(MayBeUserCredential.CredentialBlobSize - 1)
-      Marshal.Copy(MayBeUserCredential.CredentialBlob, UserCredential, CInt(0), MayBeUserCredential.CredentialBlobSize)
+      Marshal.Copy(MayBeUserCredential.CredentialBlob, UserCredential, 0, MayBeUserCredential.CredentialBlobSize)
       GetAPIKey = System.Text.Encoding.Unicode.GetString(UserCredential)
     Else
       ' Win32Exception without arguments takes the last Win32 error, so it must be created right
@@ -29,10 +29,10 @@ Friend Module Credential
       If ex.NativeErrorCode = 1168 Then
         If Not ApiKeyRequestWindow.Visible Then
           ApiKeyRequestWindow.ShowDialog()
-          If WinAPI.CredReadW(CredStoreApiKeyName, WinAPI.CredentialType.Generic, CByte(0), CredPtr) Then
+          If WinAPI.CredReadW(CredStoreApiKeyName, WinAPI.CredentialType.Generic, 0, CredPtr) Then
             MayBeUserCredential = CType(Marshal.PtrToStructure(CredPtr, GetType(WinAPI.Credential)), WinAPI.Credential)
             ReDim UserCredential(MayBeUserCredential.CredentialBlobSize - 1)
-            Marshal.Copy(MayBeUserCredential.CredentialBlob, UserCredential, CInt(0), MayBeUserCredential.CredentialBlobSize)
+            Marshal.Copy(MayBeUserCredential.CredentialBlob, UserCredential, 0, MayBeUserCredential.CredentialBlobSize)
             GetAPIKey = System.Text.Encoding.Unicode.GetString(UserCredential)
           Else
             ' The second read's own error; 1168 means the key was left blank.
