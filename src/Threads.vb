@@ -44,8 +44,8 @@ Public Class Threads
                         s = objThreads.data(i).attributes.participants.to.login
                     End If
                     If Not String.IsNullOrEmpty(s) Then
-                        Dim f2 = New TreeNode(s)
-                        n.Nodes.Add(f2)
+                        Dim вузолУчасника = New TreeNode(s)
+                        n.Nodes.Add(вузолУчасника)
                     End If
                 End If
                 TreeView1.Nodes.Add(n)
@@ -62,23 +62,23 @@ Public Class Threads
                 dic(objThreads.data(j).attributes.participants.from.login).Add(objThreads.data(j))
             Next
             For Each kvp As KeyValuePair(Of String, Generic.List(Of MyJSON.Threads.ThreadObjectClass)) In dic
-                Dim f1 = New TreeNode(kvp.Key)
+                Dim вузолУчасника = New TreeNode(kvp.Key)
                 If kvp.Value.Count > 0 Then
                     For Each val As MyJSON.Threads.ThreadObjectClass In kvp.Value
-                        Dim f2 = New TreeNode(IIf(String.IsNullOrEmpty(val.attributes.subject), "Без теми", val.attributes.subject))
-                        With f2
+                        Dim вузолПереписки = New TreeNode(IIf(String.IsNullOrEmpty(val.attributes.subject), "Без теми", val.attributes.subject))
+                        With вузолПереписки
                             .Tag = val.id
                             .Name = val.id
                             .ContextMenuStrip = ContextMenuStrip1
                         End With
                         If val.attributes.is_unread Then
-                            f1.NodeFont = New Font(TreeView1.Font, FontStyle.Bold)
-                            f2.NodeFont = New Font(TreeView1.Font, FontStyle.Bold)
+                            вузолУчасника.NodeFont = New Font(TreeView1.Font, FontStyle.Bold)
+                            вузолПереписки.NodeFont = New Font(TreeView1.Font, FontStyle.Bold)
                         End If
-                        f1.Nodes.Add(f2)
+                        вузолУчасника.Nodes.Add(вузолПереписки)
                     Next
                 End If
-                TreeView1.Nodes.Add(f1)
+                TreeView1.Nodes.Add(вузолУчасника)
             Next
         End If
         TreeView1.EndUpdate()
@@ -119,10 +119,10 @@ Public Class Threads
         If String.IsNullOrEmpty(s) Then Exit Sub
         My.Computer.FileSystem.WriteAllText(IO.Path.Combine(IO.Path.GetTempPath, "rad22.json"), s, False)
         Dim ser = New DataContractJsonSerializer(GetType(MyJSON.Threads.Messages))
-        Dim ms As MyJSON.Threads.Messages = ser.ReadObject(New MemoryStream(System.Text.Encoding.UTF8.GetBytes(s)))
-        ms.data.Reverse()
-        For j = 0 To ms.data.Count - 1
-            With ms.data(j).attributes
+        Dim повідомлення As MyJSON.Threads.Messages = ser.ReadObject(New MemoryStream(System.Text.Encoding.UTF8.GetBytes(s)))
+        повідомлення.data.Reverse()
+        For j = 0 To повідомлення.data.Count - 1
+            With повідомлення.data(j).attributes
                 Dim fd$ = .posted_at
                 Dim dt As DateTime
                 If DateTime.TryParse(.posted_at, dt) Then
@@ -236,8 +236,8 @@ Public Class Threads
         End If
         Dim id$ = e.Result
         If Not String.IsNullOrEmpty(id) AndAlso Not IsNothing(WebBrowser1.Document) AndAlso Not IsNothing(WebBrowser1.Document.GetElementById("threadid")) AndAlso WebBrowser1.Document.GetElementById("threadid").GetAttribute("name") = id Then
-            Dim f11 = WebBrowser1.Document.Body
-            f11.InnerHtml = f11.InnerHtml & "<TABLE width='100%'><TBODY><TR bgcolor='#EEEFE1'><TD align=center>Я</TD><TD align=right><TT>" & System.DateTime.Now.ToString & "</TT></TD></TR><TR><TD colspan=2><P>" & ЗамінитиЗарезервованіВHTMLСимволи(ExtTextBox1.Text) & "</P></TD></TR></TBODY></TABLE>"
+            Dim тіло = WebBrowser1.Document.Body
+            тіло.InnerHtml = тіло.InnerHtml & "<TABLE width='100%'><TBODY><TR bgcolor='#EEEFE1'><TD align=center>Я</TD><TD align=right><TT>" & System.DateTime.Now.ToString & "</TT></TD></TR><TR><TD colspan=2><P>" & ЗамінитиЗарезервованіВHTMLСимволи(ExtTextBox1.Text) & "</P></TD></TR></TBODY></TABLE>"
             ПрокрутитиОбговоренняДоНайновішогоПовідомлення()
             ExtTextBox1.ResetText()
         End If
