@@ -30,7 +30,7 @@ Partial Class MDIForm
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ПошукToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.МояСпеціалізаціяToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ЛToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ЛистуванняToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ВікнаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.КаскадToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ГоризонтальноToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -58,8 +58,8 @@ Partial Class MDIForm
         Me.ПісляЗапускуВідображатиToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ПошукToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.МоюСпеціалізаціюToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ЛистуванняToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.КToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ЛистуванняToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.КлючAPIToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.МоваToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.en = New System.Windows.Forms.ToolStripMenuItem()
         Me.uk = New System.Windows.Forms.ToolStripMenuItem()
@@ -70,7 +70,7 @@ Partial Class MDIForm
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПошукToolStripMenuItem, Me.МояСпеціалізаціяToolStripMenuItem, Me.ЛToolStripMenuItem, Me.ВікнаToolStripMenuItem, Me.НалаштуванняToolStripMenuItem, Me.ДовідкаToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПошукToolStripMenuItem, Me.МояСпеціалізаціяToolStripMenuItem, Me.ЛистуванняToolStripMenuItem, Me.ВікнаToolStripMenuItem, Me.НалаштуванняToolStripMenuItem, Me.ДовідкаToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
@@ -101,15 +101,15 @@ Partial Class MDIForm
         Me.МояСпеціалізаціяToolStripMenuItem.Text = "Мо&я спеціалізація!"
         Me.МояСпеціалізаціяToolStripMenuItem.ToolTipText = "Ctrl +2"
         '
-        'ЛToolStripMenuItem
+        'ЛистуванняToolStripMenuItem
         '
-        Me.ЛToolStripMenuItem.AccessibleDescription = "Відкриває форму з переписками"
-        Me.ЛToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.ЛToolStripMenuItem.Name = "ЛToolStripMenuItem"
-        Me.ЛToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D3), System.Windows.Forms.Keys)
-        Me.ЛToolStripMenuItem.Size = New System.Drawing.Size(86, 20)
-        Me.ЛToolStripMenuItem.Text = "&Листування!"
-        Me.ЛToolStripMenuItem.ToolTipText = "Ctrl + 3"
+        Me.ЛистуванняToolStripMenuItem.AccessibleDescription = "Відкриває форму з переписками"
+        Me.ЛистуванняToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ЛистуванняToolStripMenuItem.Name = "ЛистуванняToolStripMenuItem"
+        Me.ЛистуванняToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D3), System.Windows.Forms.Keys)
+        Me.ЛистуванняToolStripMenuItem.Size = New System.Drawing.Size(86, 20)
+        Me.ЛистуванняToolStripMenuItem.Text = "&Листування!"
+        Me.ЛистуванняToolStripMenuItem.ToolTipText = "Ctrl + 3"
         '
         'ВікнаToolStripMenuItem
         '
@@ -307,7 +307,7 @@ Partial Class MDIForm
         '
         Me.НалаштуванняToolStripMenuItem.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         Me.НалаштуванняToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.НалаштуванняToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПісляЗапускуВідображатиToolStripMenuItem, Me.КToolStripMenuItem, Me.МоваToolStripMenuItem})
+        Me.НалаштуванняToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПісляЗапускуВідображатиToolStripMenuItem, Me.КлючAPIToolStripMenuItem, Me.МоваToolStripMenuItem})
         Me.НалаштуванняToolStripMenuItem.Name = "НалаштуванняToolStripMenuItem"
         Me.НалаштуванняToolStripMenuItem.Size = New System.Drawing.Size(101, 20)
         Me.НалаштуванняToolStripMenuItem.Text = "&Налаштування"
@@ -315,7 +315,7 @@ Partial Class MDIForm
         'ПісляЗапускуВідображатиToolStripMenuItem
         '
         Me.ПісляЗапускуВідображатиToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.ПісляЗапускуВідображатиToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПошукToolStripMenuItem1, Me.МоюСпеціалізаціюToolStripMenuItem, Me.ЛистуванняToolStripMenuItem})
+        Me.ПісляЗапускуВідображатиToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПошукToolStripMenuItem1, Me.МоюСпеціалізаціюToolStripMenuItem, Me.ЛистуванняToolStripMenuItem1})
         Me.ПісляЗапускуВідображатиToolStripMenuItem.Name = "ПісляЗапускуВідображатиToolStripMenuItem"
         Me.ПісляЗапускуВідображатиToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
         Me.ПісляЗапускуВідображатиToolStripMenuItem.Text = "Після запуску відображати"
@@ -338,22 +338,22 @@ Partial Class MDIForm
         Me.МоюСпеціалізаціюToolStripMenuItem.Tag = "sw"
         Me.МоюСпеціалізаціюToolStripMenuItem.Text = "Мою спеціалізацію"
         '
-        'ЛистуванняToolStripMenuItem
+        'ЛистуванняToolStripMenuItem1
         '
-        Me.ЛистуванняToolStripMenuItem.CheckOnClick = True
-        Me.ЛистуванняToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.ЛистуванняToolStripMenuItem.Name = "ЛистуванняToolStripMenuItem"
-        Me.ЛистуванняToolStripMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.ЛистуванняToolStripMenuItem.Tag = "mw"
-        Me.ЛистуванняToolStripMenuItem.Text = "Листування"
+        Me.ЛистуванняToolStripMenuItem1.CheckOnClick = True
+        Me.ЛистуванняToolStripMenuItem1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ЛистуванняToolStripMenuItem1.Name = "ЛистуванняToolStripMenuItem1"
+        Me.ЛистуванняToolStripMenuItem1.Size = New System.Drawing.Size(181, 22)
+        Me.ЛистуванняToolStripMenuItem1.Tag = "mw"
+        Me.ЛистуванняToolStripMenuItem1.Text = "Листування"
         '
-        'КToolStripMenuItem
+        'КлючAPIToolStripMenuItem
         '
-        Me.КToolStripMenuItem.AccessibleDescription = "Відкриває вікно з запитом ключа API"
-        Me.КToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.КToolStripMenuItem.Name = "КToolStripMenuItem"
-        Me.КToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
-        Me.КToolStripMenuItem.Text = "Ключ API"
+        Me.КлючAPIToolStripMenuItem.AccessibleDescription = "Відкриває вікно з запитом ключа API"
+        Me.КлючAPIToolStripMenuItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.КлючAPIToolStripMenuItem.Name = "КлючAPIToolStripMenuItem"
+        Me.КлючAPIToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
+        Me.КлючAPIToolStripMenuItem.Text = "Ключ API"
         '
         'МоваToolStripMenuItem
         '
@@ -409,7 +409,7 @@ Partial Class MDIForm
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ПошукToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents МояСпеціалізаціяToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ЛToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЛистуванняToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ВікнаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents КаскадToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ГоризонтальноToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -437,8 +437,8 @@ Partial Class MDIForm
     Friend WithEvents ПісляЗапускуВідображатиToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ПошукToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents МоюСпеціалізаціюToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ЛистуванняToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents КToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЛистуванняToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents КлючAPIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents МоваToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents en As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents uk As System.Windows.Forms.ToolStripMenuItem

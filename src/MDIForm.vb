@@ -16,7 +16,7 @@ Public Class MDIForm
         AddHandler SystemEvents.UserPreferenceChanged, AddressOf UserPreferenceChanged_Event_handler
         ' Mono takes a menu item's shortcut only when it is set on an item that has its place on the
         ' strip; InitializeComponent sets them before the strip's layout, so they are set again.
-        For Each пункт As ToolStripMenuItem In {ПошукToolStripMenuItem, МояСпеціалізаціяToolStripMenuItem, ЛToolStripMenuItem}
+        For Each пункт As ToolStripMenuItem In {ПошукToolStripMenuItem, МояСпеціалізаціяToolStripMenuItem, ЛистуванняToolStripMenuItem}
             Dim клавіші As Keys = пункт.ShortcutKeys
             пункт.ShortcutKeys = Keys.None
             пункт.ShortcutKeys = клавіші
@@ -64,7 +64,7 @@ Public Class MDIForm
             FormSpecialization.Show()
         End If
         If My.Settings.mw Then
-            ЛистуванняToolStripMenuItem.Checked = True
+            ЛистуванняToolStripMenuItem1.Checked = True
             Threads.Show()
         End If
         For n As Integer = 0 To МоваToolStripMenuItem.DropDownItems.Count - 1
@@ -125,15 +125,14 @@ Public Class MDIForm
 
 
     Private Sub MnuAPILangChange_Click(sender As Object, e As EventArgs) Handles en.Click, uk.Click
-        Dim lng As String = DirectCast(sender, ToolStripMenuItem).Tag.ToString
-        My.Settings.APILang = lng
+        My.Settings.APILang = DirectCast(sender, ToolStripMenuItem).Tag.ToString
     End Sub
 
     ''' <summary>
     ''' The Tag values match the setting names. CheckOnClick toggles Checked before Click fires, so
     ''' the new state is the one saved.
     ''' </summary>
-    Private Sub WStart_Click(sender As Object, e As EventArgs) Handles ПошукToolStripMenuItem1.Click, МоюСпеціалізаціюToolStripMenuItem.Click, ЛистуванняToolStripMenuItem.Click
+    Private Sub WStart_Click(sender As Object, e As EventArgs) Handles ПошукToolStripMenuItem1.Click, МоюСпеціалізаціюToolStripMenuItem.Click, ЛистуванняToolStripMenuItem1.Click
         Select Case DirectCast(sender, ToolStripMenuItem).Tag.ToString
             Case "fw"
                 My.Settings.fw = DirectCast(sender, ToolStripMenuItem).Checked
@@ -177,11 +176,11 @@ Public Class MDIForm
     End Sub
 
     'Відкриває форму переговорів
-    Private Sub ЛToolStripMenuItem_Click(sender As System.Object, e As EventArgs) Handles ЛToolStripMenuItem.Click
+    Private Sub ЛистуванняToolStripMenuItem_Click(sender As System.Object, e As EventArgs) Handles ЛистуванняToolStripMenuItem.Click
         ПоказатиВікно(Threads)
     End Sub
 
-    Private Sub КлючAPIToolStripMenuItem_Click(sender As System.Object, e As EventArgs) Handles КToolStripMenuItem.Click
+    Private Sub КлючAPIToolStripMenuItem_Click(sender As System.Object, e As EventArgs) Handles КлючAPIToolStripMenuItem.Click
         ' ShowDialog on an already visible form throws, which this check prevents.
         If Not ApiKeyRequestWindow.Visible Then ApiKeyRequestWindow.ShowDialog()
     End Sub

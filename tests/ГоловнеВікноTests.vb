@@ -56,7 +56,7 @@ Public Class ГоловнеВікноTests
                  Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
                  f.Show()
                  f.ПошукToolStripMenuItem1.PerformClick()
-                 f.ЛистуванняToolStripMenuItem.PerformClick()
+                 f.ЛистуванняToolStripMenuItem1.PerformClick()
                  f.Close()
                  MyProject.Forms.MDIForm.Show()
                  Assert.True(MyProject.Forms.Form1.Visible)
@@ -75,7 +75,7 @@ Public Class ГоловнеВікноTests
                  Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
                  f.Show()
                  f.ПошукToolStripMenuItem.PerformClick()
-                 f.ЛToolStripMenuItem.PerformClick()
+                 f.ЛистуванняToolStripMenuItem.PerformClick()
                  Dim a As Form = MyProject.Forms.Form1, b As Form = MyProject.Forms.Threads
                  f.ВертикальноToolStripMenuItem.PerformClick()
                  Assert.Equal(a.Top, b.Top)
@@ -186,7 +186,7 @@ Public Class ГоловнеВікноTests
                  Dim f As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
                  f.Show()
                  MySettings.Default("APIUrl") = "http://127.0.0.1:9/v2/"
-                 f.ЛToolStripMenuItem.PerformClick()
+                 f.ЛистуванняToolStripMenuItem.PerformClick()
                  Dim кулька As Form = Nothing
                  Assert.True(Чекати(Function()
                                         кулька = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name.Contains("Balloon"))

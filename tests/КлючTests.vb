@@ -27,12 +27,12 @@ Public Class КлючTests
                                                        DirectCast(f, Freelancehunt.ApiKeyRequestWindow).OK_Button.PerformClick()
                                                    End Sub)
                  Dim головне As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
-                 головне.КToolStripMenuItem.PerformClick()
+                 головне.КлючAPIToolStripMenuItem.PerformClick()
                  Assert.Equal(Ключ, показано)
                  Assert.False(WinAPI.CredReadW(Credential.CredStoreApiKeyName, WinAPI.CredentialType.Generic, 0, IntPtr.Zero))
                  Assert.Equal(1168, Runtime.InteropServices.Marshal.GetLastWin32Error())
                  Ввести("")
-                 головне.КToolStripMenuItem.PerformClick()
+                 головне.КлючAPIToolStripMenuItem.PerformClick()
                  Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name.Contains("MessageBox")))
              End Sub)
     End Sub

@@ -8,7 +8,7 @@ Public Class ЛистуванняTests
         MySettings.Default.threads_by_subject = за_темами
         Dim головне As Freelancehunt.MDIForm = MyProject.Forms.MDIForm
         головне.Show()
-        головне.ЛToolStripMenuItem.PerformClick()
+        головне.ЛистуванняToolStripMenuItem.PerformClick()
         Dim f As Freelancehunt.Threads = MyProject.Forms.Threads
         Assert.True(Чекати(Function() f.TreeView1.Nodes.Count > 0))
         Return f
