@@ -69,7 +69,7 @@ Public Class ЛистуванняTests
     End Sub
 
     <Fact>
-    Sub J9_ПереписказБезУчасниківНеЗаважаєГрупуватиЗаУчасниками()
+    Sub J9_ПерепискаБезУчасниківНеЗаважаєГрупуватиЗаУчасниками()
         НаUI(Sub()
                  Dim seed As String = IO.Path.GetTempFileName()
                  IO.File.WriteAllText(seed, "{""profile"": {""id"": ""1001"", ""type"": ""freelancer"", ""attributes"": {""login"": ""ivan_petrenko""}}, ""threads"": [" &
@@ -100,7 +100,7 @@ Public Class ЛистуванняTests
     End Sub
 
     <Theory, InlineData(True), InlineData(False)>
-    Sub J11_ПереписказВидаляєтьсяЛишеПісляТак(за_темами As Boolean)
+    Sub J11_ПерепискаВидаляєтьсяЛишеПісляТак(за_темами As Boolean)
         НаUI(Sub()
                  Dim f As Freelancehunt.Threads = Відкрити(за_темами)
                  Відповісти(DialogResult.No)
@@ -115,7 +115,7 @@ Public Class ЛистуванняTests
     End Sub
 
     <Theory, InlineData(True), InlineData(False)>
-    Sub J12_ПереписказПозначаєтьсяПрочитаною(за_темами As Boolean)
+    Sub J12_ПерепискаПозначаєтьсяПрочитаною(за_темами As Boolean)
         НаUI(Sub()
                  Dim f As Freelancehunt.Threads = Відкрити(за_темами)
                  Dim n As TreeNode = Вибрати(f, "201")
@@ -132,7 +132,7 @@ Public Class ЛистуванняTests
     End Sub
 
     <Fact>
-    Sub J13_СторінкаПереписиВідкриваєтьсяВБраузері()
+    Sub J13_СторінкаПерепискиВідкриваєтьсяВБраузері()
         НаUI(Sub()
                  Dim f As Freelancehunt.Threads = Відкрити(True)
                  Вибрати(f, "203")
