@@ -90,29 +90,14 @@ Module FreelancehuntAPI
     ''' </summary>
     Public Function ЗавантажитиДаніПроВказанеОголошення(id As String) As String
         If String.IsNullOrEmpty(id) Then Return String.Empty
-
-        Dim ОголошенняПро As String = String.Empty
-
-        Dim Request As Net.HttpWebRequest = CreateRequest("projects/" + id, "GET", Nothing)
-        If IsNothing(Request) Then Return ОголошенняПро
-
-        ОголошенняПро = Read(Request)
-
-        Return ОголошенняПро
+        Return Отримати("projects/" + id)
     End Function
     ''' <summary>
     ''' Returns the raw JSON of my/feed. It is empty if no request was built and Nothing if the call
     ''' failed.
     ''' </summary>
     Public Function МояСпеціалізація() As String
-
-        Dim Стрічка As String = String.Empty
-        Dim Request As Net.HttpWebRequest = CreateRequest("my/feed", "GET", Nothing)
-        If IsNothing(Request) Then Return Стрічка
-
-        Стрічка = Read(Request)
-
-        Return Стрічка
+        Return Отримати("my/feed")
     End Function
 
     ''' <summary>Помічає прочитаними сповіщення про опублікування нових оголошень за вибранними критеріями фільтрування.</summary>
@@ -150,13 +135,7 @@ Module FreelancehuntAPI
     ''' Returns the raw JSON of my/profile, or an empty string if no request was built.
     ''' </summary>
     Public Function MyProfile() As String
-        Dim Result As String = String.Empty
-        Dim Request As Net.HttpWebRequest = CreateRequest("my/profile", "GET", Nothing)
-        If IsNothing(Request) Then Return Result
-
-        Result = Read(Request)
-
-        Return Result
+        Return Отримати("my/profile")
     End Function
 
     ''' <summary>
